@@ -866,7 +866,7 @@ Public Class Svc420107M11P01V01
             SelectPrintNO = cmbPrintNo.SelectedValue.ToString
         End If
 
-        Dim tbl As DataTable = EntT070PrtLblCnfMst.SelectPrintNoDropDownItems(argData)
+        Dim tbl As DataTable = T070PrtLblCnfMst.SelectPrintNoDropDownItems(argData)
 
         Dim items As New DropDownItems()
         ' A leading blank item lets the combo hold no invoice type.

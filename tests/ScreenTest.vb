@@ -47,7 +47,6 @@ Public MustInherit Class ScreenTest
         If Not m_Changed.ContainsKey(key) Then m_Changed(key) = config.AppSettings.Settings(key).Value
         config.AppSettings.Settings(key).Value = value
         config.Save()
-        ConfigurationManager.RefreshSection("appSettings")
     End Sub
 
     ''' <summary>Opens the screen as a parent would, after setup has set its properties.</summary>

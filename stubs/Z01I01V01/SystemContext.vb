@@ -17,11 +17,14 @@ Namespace jp.pelrora.LabelPrintClient.Z01I01V01.Configuration
 
         ''' <summary>Reads the sign-in values; False when one of them is missing.</summary>
         Public Shared Function Initialize() As Boolean
-            ConfigurationManager.RefreshSection("appSettings")
-            Dim s As System.Collections.Specialized.NameValueCollection = ConfigurationManager.AppSettings
+            ' The settings file is read anew each time, so a changed setting counts from the next start.
+            Dim settings As KeyValueConfigurationCollection = ConfigurationManager.OpenMappedExeConfiguration(
+                New ExeConfigurationFileMap With {.ExeConfigFilename = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile},
+                ConfigurationUserLevel.None).AppSettings.Settings
             For Each key As String In New String() {"ComMemberID", "ComPcID", "LoginGroupID", "LoginGroupNM", "LoginUserID", "LoginUserNM", "MachineId", "CommonCust", "AllowConfirmMsg", "AddressExcludeFlg", "FrzUtlPbyFlg"}
-                If s(key) Is Nothing Then Return False
+                If settings(key) Is Nothing Then Return False
             Next
+            Dim s As Func(Of String, String) = Function(key) settings(key).Value
             ComMemberID = s("ComMemberID")
             ComPcID = s("ComPcID")
             LoginGroupID = s("LoginGroupID")

@@ -29,6 +29,9 @@ Public Class StartAndPagingTests
         Assert.Equal("様", form.cmbKeisho_kbn.Text)
         Assert.Equal(6, form.cmbYubin_sbt.Items.Count)
         Assert.Equal("（登録）", form.lblMode.Text)
+        Assert.False(form.frgGrid.AllowEditing)
+        form.chkKokyaku_otodoke_sbt.Checked = True
+        Assert.True(form.frgGrid.AllowEditing)
         Assert.False(form.btnNext.Visible)
     End Sub
 

@@ -291,6 +291,11 @@ Namespace jp.pelrora.LabelPrintClient.Z01I01V01.Controls
         Public Property AllCheckBox As CheckBox
         Public Property Value As Object
 
+        ''' <summary>The grid starts read-only; the screen allows editing where it needs it.</summary>
+        Public Sub New()
+            AllowEditing = False
+        End Sub
+
         Public ReadOnly Property Id As Integer Implements IControlEx.Id
             Get
                 Return m_Id

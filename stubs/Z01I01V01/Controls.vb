@@ -246,7 +246,7 @@ Namespace jp.pelrora.LabelPrintClient.Z01I01V01.Controls
     Public Class CollapseGroupBox
         Inherits GroupBox
 
-        Public ReadOnly collapseBox As New CollapseBox With {.Text = "-", .Size = New Size(18, 18)}
+        Public ReadOnly collapseBox As New CollapseBox With {.Text = "-", .Size = New Size(24, 20), .Padding = Padding.Empty}
         Public Property Parallel_ID As Integer
         Private m_OpenHeight As Integer
 

@@ -8,7 +8,7 @@ Namespace Byd.Connection
     Public Class DataAccess
         Private Shared m_Instance As DataAccess
         Private m_Connection As SqliteConnection
-        Friend m_Transaction As SqliteTransaction
+        Private m_Transaction As SqliteTransaction
 
         Public Shared Function GetInstance() As DataAccess
             If m_Instance Is Nothing Then

@@ -2,7 +2,7 @@ Imports jp.pelrora.LabelPrintClient.Z01I01V01
 
 ''' <summary>
 ''' Sets the screen for its mode and the paging buttons for the shown page, and hands the
-''' print-number handler of the screen to the combos it depends on.
+''' print-number handler of the screen to the combos it depends on, for the user's changes only.
 ''' </summary>
 Public Class Fnc420107M11P01V01
 
@@ -11,12 +11,18 @@ Public Class Fnc420107M11P01V01
     Public Sub New(ByVal argForm As CustomerEditForm)
         m_form = argForm
         With m_form
-            AddHandler .cmbYubin_sbt.SelectedIndexChanged, AddressOf .SetPrintNoControl
-            AddHandler .cmbMotochaku_sbt.SelectedIndexChanged, AddressOf .SetPrintNoControl
-            AddHandler .cmbTodokehagaki_kbn.SelectedIndexChanged, AddressOf .SetPrintNoControl
-            AddHandler .cmbHorei_sbt.SelectedIndexChanged, AddressOf .SetPrintNoControl
-            AddHandler .cmbHaitatsujikan_kbn.SelectedIndexChanged, AddressOf .SetPrintNoControl
+            AddHandler .cmbYubin_sbt.SelectedIndexChanged, AddressOf PrintNoCombo_SelectedIndexChanged
+            AddHandler .cmbMotochaku_sbt.SelectedIndexChanged, AddressOf PrintNoCombo_SelectedIndexChanged
+            AddHandler .cmbTodokehagaki_kbn.SelectedIndexChanged, AddressOf PrintNoCombo_SelectedIndexChanged
+            AddHandler .cmbHorei_sbt.SelectedIndexChanged, AddressOf PrintNoCombo_SelectedIndexChanged
+            AddHandler .cmbHaitatsujikan_kbn.SelectedIndexChanged, AddressOf PrintNoCombo_SelectedIndexChanged
         End With
+    End Sub
+
+    ''' <summary>印字№の絞り込みは、ユーザが変更したとき（そのコンボが画面のアクティブコントロールのとき）
+    ''' だけ行う。顧客の読込など、プログラムが設定した値では行わない。</summary>
+    Private Sub PrintNoCombo_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If m_form.ActiveControl Is sender Then m_form.SetPrintNoControl(sender, e)
     End Sub
 
     ''' <summary>モード別の画面設定</summary>

@@ -33,12 +33,19 @@ Public Class ListsAndDialogTests
     Public Sub PrintNumbersFollowTheChoicesAndAChosenOneThatDropsOutIsClearedWithAWarning()
         Dim form As CustomerEditForm = Open(1)
         Dim numbers As Func(Of String()) = Function() form.cmbPrint_no.Items.Cast(Of DataRowView)().Select(Function(item) item("VALUE").ToString()).ToArray()
-        Assert.Equal({"", "P01", "P02", "P03", "P04", "P05", "P07", "P08"}, numbers())
-        form.cmbYubin_sbt.SelectedValue = "0"
+        Dim all As String() = {"", "P01", "P02", "P03", "P04", "P05", "P06", "P07", "P08"}
+        Assert.Equal(all, numbers())
+        ' Only the user's changes (the combo focused) refilter the list.
+        Dim choose As Action(Of ComboBox, String) = Sub(combo, value)
+                                                        combo.Focus()
+                                                        combo.SelectedValue = value
+                                                    End Sub
         form.cmbMotochaku_sbt.SelectedValue = "1"
+        Assert.Equal(all, numbers())
+        choose(form.cmbYubin_sbt, "0")
         Assert.Equal({"", "P02", "P04", "P07", "P08"}, numbers())
         form.cmbPrint_no.SelectedValue = "P02"
-        Answer(Sub() form.cmbMotochaku_sbt.SelectedValue = "2", DialogResult.OK)
+        Answer(Sub() choose(form.cmbMotochaku_sbt, "2"), DialogResult.OK)
         Assert.Equal({"選択中の送り状種別がクリアされます"}, Seen)
         Assert.Null(form.cmbPrint_no.SelectedValue)
         Assert.Equal({"", "P03", "P04", "P07", "P08"}, numbers())

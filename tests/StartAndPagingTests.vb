@@ -38,19 +38,26 @@ Public Class StartAndPagingTests
     <Fact>
     Public Sub NextAndPreviousPageThroughTheWorkTable()
         Dim form As CustomerEditForm = Open(2)
-        form.btnNext.PerformClick()
+        form.btnNext.Focus()
+        Answer(Sub()
+                   form.btnNext.PerformClick()
+                   Assert.Equal("梅田 次郎", form.txtKokyaku1_nm.Text)
+                   Assert.Equal("P04", form.cmbPrint_no.SelectedValue)
+                   Assert.Equal({0L, 0L, 1L}, {form.frgGrid(1, 1), form.frgGrid(2, 1), form.frgGrid(3, 1)})
+                   Assert.True(form.btnPrevious.Enabled)
+                   form.btnNext.PerformClick()
+                   Assert.Equal("札幌 三郎", form.txtKokyaku1_nm.Text)
+                   Assert.False(form.btnNext.Enabled)
+                   Assert.False(form.frgGrid.AllowEditing)
+                   form.btnPrevious.PerformClick()
+               End Sub)
+        ' Loaded values never refilter the print numbers: no warning, and the stored one stays.
+        Assert.Empty(Seen)
         Assert.Equal("梅田 次郎", form.txtKokyaku1_nm.Text)
-        Assert.Equal({0L, 0L, 1L}, {form.frgGrid(1, 1), form.frgGrid(2, 1), form.frgGrid(3, 1)})
-        Assert.True(form.btnPrevious.Enabled)
-        form.btnNext.PerformClick()
-        Assert.Equal("札幌 三郎", form.txtKokyaku1_nm.Text)
-        Assert.False(form.btnNext.Enabled)
-        Assert.False(form.frgGrid.AllowEditing)
-        ' Back on a 郵便種別 whose print numbers leave out the shown one: its warning is answered.
-        Answer(Sub() form.btnPrevious.PerformClick(), DialogResult.OK)
-        Assert.Equal({"選択中の送り状種別がクリアされます"}, Seen)
-        Assert.Equal("梅田 次郎", form.txtKokyaku1_nm.Text)
+        Assert.Equal("P04", form.cmbPrint_no.SelectedValue)
         Assert.True(form.btnNext.Enabled)
+        Answer(Sub() form.btnSubmit.PerformClick(), DialogResult.OK, DialogResult.OK)
+        Assert.Equal("P04", Scalar("select print_no from T070CliMst where kokyaku_long_seq = '2'"))
     End Sub
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports jp.pelrora.LabelPrintClient.CustomerMaster
 
-''' <summary>Jobs 1, 4 and 16: the screen opens in each mode, pages and closes.</summary>
+''' <summary>Jobs 1, 4 and 16: the screen opens in each mode (or says why it can't), pages and closes.</summary>
 Public Class StartAndPagingTests
     Inherits ScreenTest
 
@@ -33,6 +33,16 @@ Public Class StartAndPagingTests
         form.chkKokyaku_otodoke_sbt.Checked = True
         Assert.True(form.frgGrid.AllowEditing)
         Assert.False(form.btnNext.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub AnAddressEngineThatCannotStartIsShownAndClosesTheScreen()
+        Exec("drop table T021PostalCodeList")
+        Dim form As CustomerEditForm = Nothing
+        Answer(Sub() form = Open(1), DialogResult.OK)
+        Assert.Equal({"住所検索エンジン起動エラー"}, Seen)
+        Assert.True(form.IsDisposed)
+        Assert.Equal("0", Scalar("select count(1) from T070WrkToggleState"))
     End Sub
 
     <Fact>

@@ -1,5 +1,5 @@
-' Stand-in for the base screen of the product's common framework (Z01I01V01): the load order,
-' the field check on leaving an input, the group check and clearing of the inputs.
+' Stand-in for the base screen of the product's common framework (Z01I01V01): the load order
+' (an error there is shown and closes the screen), the field check on leaving an input, the group check and clearing of the inputs.
 Imports jp.pelrora.LabelPrintClient.Z01I01V01.Controls
 
 Namespace jp.pelrora.LabelPrintClient.Z01I01V01.Forms
@@ -9,6 +9,7 @@ Namespace jp.pelrora.LabelPrintClient.Z01I01V01.Forms
 
         Protected m_Controls As New List(Of IControlEx)
         Protected m_IsCheckGroup As Boolean
+        Private m_Loaded As Boolean
 
         Protected Overridable Sub Initialize()
         End Sub
@@ -26,18 +27,26 @@ Namespace jp.pelrora.LabelPrintClient.Z01I01V01.Forms
             Return True
         End Function
 
+        ''' <summary>An error while loading shows its message and closes the screen.</summary>
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-            Initialize()
-            For Each item As IControlEx In m_Controls
-                AddHandler DirectCast(item, Control).Leave, AddressOf Item_Leave
-            Next
-            InitializeForm()
-            SetToggleStatus()
+            Try
+                Initialize()
+                For Each item As IControlEx In m_Controls
+                    AddHandler DirectCast(item, Control).Leave, AddressOf Item_Leave
+                Next
+                InitializeForm()
+                SetToggleStatus()
+                m_Loaded = True
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Close()
+                Return
+            End Try
             MyBase.OnLoad(e)
         End Sub
 
         Protected Overrides Sub OnFormClosing(ByVal e As FormClosingEventArgs)
-            SaveToggleStatus()
+            If m_Loaded Then SaveToggleStatus()
             MyBase.OnFormClosing(e)
         End Sub
 

@@ -1,5 +1,6 @@
 ' Stand-in for the base screen of the product's common framework (Z01I01V01): the load order
-' (an error there is shown and closes the screen), the field check on leaving an input, the group check and clearing of the inputs.
+' (an error there is shown and closes the screen), the field check on leaving an input, the
+' group check and clearing of the inputs.
 Imports jp.pelrora.LabelPrintClient.Z01I01V01.Controls
 
 Namespace jp.pelrora.LabelPrintClient.Z01I01V01.Forms

@@ -124,6 +124,7 @@ Partial Public Class CustomerEditForm
             End If
 
         End If
+        subForm.Dispose()
 
     End Sub
 

@@ -681,6 +681,8 @@ Public Class CustomerMasterAccess
 
                 pq = dAccess.CreatePreparedQuery(sb.ToString())
                 pq.ExecuteNoQuery()
+                pq.Dispose()
+                pq = Nothing
 
             Next
 

@@ -741,7 +741,7 @@ Public Class Svc420107M11P01V01
         ' The first two characters of adrjiscd are taken as the prefecture code, so adrjiscd must
         ' hold at least two characters here. For example "12345678901" gives prefcode "12". A
         ' blank value, or the all-zero value tested here, returns false without querying.
-        If Not Utility.Core.IsNullOrWhiteSpace(adrjiscd) AndAlso adrjiscd <> "0000000000000" Then
+        If Not Utility.Core.IsNullOrWhiteSpace(adrjiscd) AndAlso adrjiscd <> "00000000000" Then
             existAdr = Svc420107M11P01V01.IsSameTodofukenData(adrjiscd.Substring(0, 2), postalcode)
         End If
 

@@ -251,7 +251,7 @@ Partial Public Class CustomerEditForm
                 Dim codeStr As String = Me.txtKokyaku_zip.Value.ToString().Replace("_", "").Replace("-", "")
                 Dim postalInfo As Entity.T021PostalCodeList.PostalRow = Nothing
                 If codeStr = String.Empty Then Return True
-                postalInfo = JISUtility.ConvertZipToJis(Me.txtKokyaku_zip.Value.ToString().Replace("_", "").Replace("-", ""))
+                postalInfo = JISUtility.ConvertZipToJis(codeStr)
 
                 ' An empty PslNum keeps the text as typed; otherwise the field takes the
                 ' lookup's form of the number.
@@ -461,7 +461,7 @@ Partial Public Class CustomerEditForm
             Return
         End If
 
-        postalInfo = JISUtility.ConvertZipToJis(Me.txtKokyaku_zip.Value.ToString().Replace("_", "").Replace("-", ""))
+        postalInfo = JISUtility.ConvertZipToJis(codeStr)
 
         ' An empty AllPfcNme is treated as no match and leaves every field as it was.
         If DBHelper.GetString(postalInfo.AllPfcNme).Trim() = String.Empty Then

@@ -14,17 +14,17 @@ Partial Public Class CustomerEditForm
     'トグルボックスの開閉読み込み処理
     Public Overrides Sub SetToggleStatus()
         ' A True saved state opens the box and anything else collapses it.
-        If T070WrkToggleState.GetToggleState(Me.FORM_ID, "CollapseGroupBox1") Then
+        If T070WrkToggleState.GetToggleState(FORM_ID, "CollapseGroupBox1") Then
             Me.CollapseGroupBox1.Maxmize()
         Else
             Me.CollapseGroupBox1.Minimize()
         End If
-        If T070WrkToggleState.GetToggleState(Me.FORM_ID, "CollapseGroupBox2") Then
+        If T070WrkToggleState.GetToggleState(FORM_ID, "CollapseGroupBox2") Then
             Me.CollapseGroupBox2.Maxmize()
         Else
             Me.CollapseGroupBox2.Minimize()
         End If
-        If T070WrkToggleState.GetToggleState(Me.FORM_ID, "CollapseGroupBox3") Then
+        If T070WrkToggleState.GetToggleState(FORM_ID, "CollapseGroupBox3") Then
             Me.CollapseGroupBox3.Maxmize()
         Else
             Me.CollapseGroupBox3.Minimize()
@@ -37,19 +37,19 @@ Partial Public Class CustomerEditForm
         ' open one. SetToggleStatus reads the same keys back, so the key strings here and there
         ' must stay identical.
         If Me.CollapseGroupBox1.collapseBox.IsPlus Then
-            T070WrkToggleState.SaveToggleState(Me.FORM_ID, "CollapseGroupBox1", False)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox1", False)
         Else
-            T070WrkToggleState.SaveToggleState(Me.FORM_ID, "CollapseGroupBox1", True)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox1", True)
         End If
         If Me.CollapseGroupBox2.collapseBox.IsPlus Then
-            T070WrkToggleState.SaveToggleState(Me.FORM_ID, "CollapseGroupBox2", False)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox2", False)
         Else
-            T070WrkToggleState.SaveToggleState(Me.FORM_ID, "CollapseGroupBox2", True)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox2", True)
         End If
         If Me.CollapseGroupBox3.collapseBox.IsPlus Then
-            T070WrkToggleState.SaveToggleState(Me.FORM_ID, "CollapseGroupBox3", False)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox3", False)
         Else
-            T070WrkToggleState.SaveToggleState(Me.FORM_ID, "CollapseGroupBox3", True)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox3", True)
         End If
     End Sub
 

@@ -291,8 +291,8 @@ Partial Public Class CustomerEditForm
         FormFunctions.SetControlStatus(ProcessMode)
         service.SetHeadData()
         service.SetFormGrid()
-        ' Only mode 2 loads page data, using NowPage, which starts at 0.
-        If ProcessMode = 2 Then
+        ' Only update mode loads page data, using NowPage, which starts at 0.
+        If ProcessMode = Z01I01V01.Constant.ProcessMode.UPDATE_MODE Then
             service.SetPageData(FormFunctions, NowPage)
         End If
     End Sub

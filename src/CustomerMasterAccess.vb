@@ -587,7 +587,6 @@ Public Class CustomerMasterAccess
 
         Dim sb As StringBuilder = New StringBuilder()
         Dim pq As PreparedQuery = Nothing
-        Dim res As Boolean = False
 
         ' Removes every group row of this customer in the current scope; finding zero rows is
         ' not an error. Together with InsertGroupData this replaces a customer's groups as a
@@ -630,7 +629,6 @@ Public Class CustomerMasterAccess
                                ByVal kokyaku_long_seq As String)
 
         Dim pq As PreparedQuery = Nothing
-        Dim res As Boolean = False
         ' sort_seq follows the order of dt.Rows, starting at 0: three rows get 0, 1 and 2.
         Dim nomax As Integer = 0
 

@@ -7,9 +7,6 @@ Imports Byd.Connection
 
 Partial Public Class CustomerEditForm
     Inherits Z01I01V01.Forms.BaseSubForm
-    '画面ID    
-
-    'サービス
 
     'トグルボックスの開閉読み込み処理
     Public Overrides Sub SetToggleStatus()

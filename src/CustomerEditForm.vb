@@ -80,10 +80,6 @@ Partial Public Class CustomerEditForm
     ''' 顧客区分関連
     ''' </summary>
     Private m_Kokyaku_goirai_sbt As Boolean
-    ''' <summary>
-    ''' Boolean fields start as False, so all three flags read as unchecked until they are
-    ''' explicitly assigned.
-    ''' </summary>
     Private m_Kokyaku_otodoke_sbt As Boolean
     Private m_Kokyaku_syuka_sbt As Boolean
 
@@ -91,11 +87,6 @@ Partial Public Class CustomerEditForm
     ''' 顧客キー
     ''' </summary>
     Private m_Kokyaku_key_cd As String
-    ''' <summary>
-    ''' String fields start as Nothing, not as an empty string. Code that reads one before it is
-    ''' assigned must handle Nothing, for example by comparing with String.IsNullOrEmpty instead of
-    ''' "".
-    ''' </summary>
     Private m_Kokyaku1_nm As String
     Private m_Kokyaku2_nm As String
     Private m_Keisho_kbn As String
@@ -104,10 +95,6 @@ Partial Public Class CustomerEditForm
     ''' 郵便番号・住所関連
     ''' </summary>
     Private m_Kokyaku_zip As String
-    ''' <summary>
-    ''' The postal code and the three address parts are kept as separate fields, so each one has to
-    ''' be assigned on its own. Setting m_Kokyaku_zip does not change any of the address fields.
-    ''' </summary>
     Private m_Kokyaku_adr1 As String
     Private m_Kokyaku_adr2 As String
     Private m_Kokyaku_adr3 As String
